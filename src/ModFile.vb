@@ -1,5 +1,22 @@
 Module ModFile
     Public G_Dir As String  'カレントディレクトリ
+    Public G_Licence As Integer 'ライセンス(9:登録済)
+    Public g_FlgEnd As Integer '実行完了フラグ
+    Public GTMaxActionList As Integer '実行回数
+
+    Public G_FilProjectInfo As String
+    Public G_BuffProjectInfo() As CStrProjectInfo
+    Public G_SelectProjectNo As Integer
+
+    Public G_FilActionList As String
+    Public G_BuffActionList() As CStrActionList
+    Public G_SelectActionNo As Integer
+
+    Public G_FilActionData As String
+    Public G_BuffAction() As CStrAction
+
+    Public G_FilActionADVList As String
+    Public G_BuffActionADVList() As CStrActionADVList
 
     ''' <summary>
     ''' All path parts start with a backslash, so they are appended to a directory path that has no
@@ -230,12 +247,12 @@ ErrProc:
         FF = FreeFile()
         FileOpen(FF, pFileName, OpenMode.Output)
 
-        ' Every record except index pSelectPJNo is written back with its stored PIChain, so chain
-        ' numbers can have gaps after a delete.
+        ' Every record except index pSelectPJNo is written back renumbered 0..n-1, as
+        ' DelActionList does, so each chain matches its list position.
         For i = 0 To pData.Length - 1
             If pSelectPJNo <> i Then
                 'fileのpData(i).のところをCStrProjectInfoの構造体から取得する。
-                Write(FF, pData(i).PIChain)
+                Write(FF, Trim(Str(j)))
                 Write(FF, pData(i).ProjectName)
                 Write(FF, pData(i).ProjectNo)
                 Write(FF, pData(i).PMName)
@@ -245,6 +262,7 @@ ErrProc:
                 ' WriteLine ends the record; the preceding Write calls only separate fields with
                 ' commas.
                 WriteLine(FF, pData(i).UpdateDate)
+                j += 1
             End If
 
         Next
