@@ -60,21 +60,24 @@ Public MustInherit Class FormTest
         Next
     End Sub
 
+    ''' <summary>Runs pAction once on the first shown window for which pCond holds.</summary>
+    Protected Sub OnWindow(ByVal pCond As Func(Of Form, Boolean), ByVal pAction As Action(Of Form))
+        Pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(pCond, pAction))
+    End Sub
+
     ''' <summary>Runs pAction on the next modal window of type T.</summary>
     Protected Sub OnModal(Of T As Form)(ByVal pAction As Action(Of T))
-        Pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
-            Function(f) TypeOf f Is T AndAlso f.Modal, Sub(f) pAction(DirectCast(f, T))))
+        OnWindow(Function(f) TypeOf f Is T AndAlso f.Modal, Sub(f) pAction(DirectCast(f, T)))
     End Sub
 
     ''' <summary>Chooses pFile in the open file dialog pDialog when it shows.</summary>
     Protected Sub OnFileDialog(ByVal pDialog As FileDialog, ByVal pFile As String)
         Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(pDialog)
-        Pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
-            Function(f) CType(field("openSaveButton"), Button).FindForm() Is f,
+        OnWindow(Function(f) CType(field("openSaveButton"), Button).FindForm() Is f,
             Sub(f)
                 CType(field("fileNameComboBox"), ComboBox).Text = pFile
                 CType(field("openSaveButton"), Button).PerformClick()
-            End Sub))
+            End Sub)
     End Sub
 
     Protected Shared Sub Pump(Optional ByVal pMs As Integer = 100)
