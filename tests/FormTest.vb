@@ -22,16 +22,23 @@ Public MustInherit Class FormTest
         ChDir(DataDir)
         G_Licence = 0
         g_FlgEnd = 0
+        ' A fault in an event handler is kept as a message instead of opening the exception dialog.
+        AddHandler Application.ThreadException, AddressOf OnThreadException
         Tmr.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Tmr.Stop()
+        RemoveHandler Application.ThreadException, AddressOf OnThreadException
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
         ChDir(OldDir)
         Directory.Delete(DataDir, True)
+    End Sub
+
+    Private Sub OnThreadException(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+        Messages.Add(e.Exception.GetType().Name)
     End Sub
 
     ''' <summary>The program's default form instances.</summary>
@@ -52,8 +59,17 @@ Public MustInherit Class FormTest
             For Each p In Pending.ToList()
                 If p.Key(f) Then
                     Pending.Remove(p)
-                    ' Run from the message queue, so that a modal window it opens is served too.
-                    f.BeginInvoke(p.Value, f)
+                    ' Run from the message queue, so that a modal window it opens is served too; a fault
+                    ' is kept as a message and closes the window, so that the test ends.
+                    f.BeginInvoke(New Action(
+                        Sub()
+                            Try
+                                p.Value.Invoke(f)
+                            Catch ex As Exception
+                                Messages.Add(ex.GetType().Name)
+                                f.Close()
+                            End Try
+                        End Sub))
                     Return
                 End If
             Next
@@ -119,7 +135,7 @@ Public MustInherit Class FormTest
     End Sub
 
     ''' <summary>One step as DlgActSettings saves it.</summary>
-    Protected Shared Function Stp(ByVal pKind As Integer, Optional ByVal pX As Integer = 0, Optional ByVal pY As Integer = 0, Optional ByVal pWait As String = "", Optional ByVal pText As String = "", Optional ByVal pSoft As String = "") As String
+    Protected Shared Function Stp(ByVal pKind As Integer, Optional ByVal pX As String = "", Optional ByVal pY As String = "", Optional ByVal pWait As String = "", Optional ByVal pText As String = "", Optional ByVal pSoft As String = "") As String
         Return String.Format("""{0}"",""{1}"",""{2}"",""{3}"",""{4}"",""{5}"",""20240101""", pX, pY, pKind, pWait, pText, pSoft)
     End Function
 
