@@ -91,8 +91,11 @@ Public MustInherit Class FormTest
         Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(pDialog)
         OnWindow(Function(f) CType(field("openSaveButton"), Button).FindForm() Is f,
             Sub(f)
-                CType(field("fileNameComboBox"), ComboBox).Text = pFile
-                CType(field("openSaveButton"), Button).PerformClick()
+                ' The folder first, then the file, whichever folder the dialog remembered.
+                For Each strName In {Path.GetDirectoryName(pFile), Path.GetFileName(pFile)}
+                    CType(field("fileNameComboBox"), ComboBox).Text = strName
+                    CType(field("openSaveButton"), Button).PerformClick()
+                Next
             End Sub)
     End Sub
 
