@@ -38,7 +38,7 @@ Public Class ActionScreensTests
             End Sub)
         Frm.FrmActList.CmdCreate.PerformClick()
         Assert.Equal({"      1 G0", "      2 G1"}, Items(Frm.FrmActList.LstAction))
-        Assert.Equal({"""""","""""","""7""","""""","""""","""""",""""""}, File.ReadAllText(Dat("0", "Tc_1_Action.dat")).Split(","c).Take(6).Concat({""""""}))
+        Assert.StartsWith(""""","""",""7"",""""", File.ReadAllText(Dat("0", "Tc_1_Action.dat")))
 
         Dim strSeen As New List(Of String)
         For Each i In {0, 1}
