@@ -147,24 +147,26 @@ Public Class ActionScreensTests
         WithNewGroup(
             Sub(dlg)
                 d = dlg
+                ' The points of the lines, in list order.
+                Dim points = Function() String.Join("|", Items(d.LstAction).Select(Function(l) l.Substring(0, 3)))
                 Add(d, CS_LeftCilck, "1,1")
                 Add(d, CS_LeftCilck, "2,2")
                 Add(d, CS_LeftCilck, "3,3")
                 d.RadMode2.Checked = True
                 d.LstAction.SelectedIndex = 0
                 Add(d, CS_LeftCilck, "4,4")
-                strSteps.Add(String.Join("|", Items(d.LstAction).Select(Function(l) l.Substring(0, 3))))
+                strSteps.Add(points())
                 d.LstAction.SelectedIndex = 1
                 d.CmdListUp.PerformClick()
-                strSteps.Add(String.Join("|", Items(d.LstAction).Select(Function(l) l.Substring(0, 3))) & "@" & d.LstAction.SelectedIndex)
+                strSteps.Add(points() & "@" & d.LstAction.SelectedIndex)
                 d.CmdListDown.PerformClick()
-                strSteps.Add(String.Join("|", Items(d.LstAction).Select(Function(l) l.Substring(0, 3))) & "@" & d.LstAction.SelectedIndex)
+                strSteps.Add(points() & "@" & d.LstAction.SelectedIndex)
                 MsgAnswer = DialogResult.No
                 d.CmdListDelete.PerformClick()
                 MsgAnswer = DialogResult.Yes
                 d.CmdListDelete.PerformClick()
                 d.CmdBackData.PerformClick()
-                strSteps.Add(String.Join("|", Items(d.LstAction).Select(Function(l) l.Substring(0, 3))) & " back " & d.TxtLocate.Text)
+                strSteps.Add(points() & " back " & d.TxtLocate.Text)
                 d.LstAction.SelectedIndex = 0
                 Raise(d.LstAction, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
                 strSteps.Add(d.CmdInputData.Text & " " & d.TxtLocate.Text & " " & d.CmdRegist.Enabled)
