@@ -199,7 +199,7 @@ Public Class DlgActSettings
         If CheckFlg(1) = 1 Then
             If Trim(TxtSleepTime.Text) = "" Then
                 MsgBox("必須項目に、入力がありません。", MsgBoxStyle.Information, "PROP")
-                TxtLocate.Select()
+                TxtSleepTime.Select()
                 Exit Sub
             Else
                 ' The comma is the field separator of the list line, so a comma in any value would
@@ -225,7 +225,7 @@ Public Class DlgActSettings
         If CheckFlg(2) = 1 Then
             If Trim(TxtInputText.Text) = "" Then
                 MsgBox("必須項目に、入力がありません。", MsgBoxStyle.Information, "PROP")
-                TxtLocate.Select()
+                TxtInputText.Select()
                 Exit Sub
             Else
                 If InStr(TxtInputText.Text, ",") > 0 Then
@@ -243,7 +243,7 @@ Public Class DlgActSettings
         If CheckFlg(3) = 1 Then
             If Trim(TxtSoftweaText.Text) = "" Then
                 MsgBox("必須項目に、入力がありません。", MsgBoxStyle.Information, "PROP")
-                TxtLocate.Select()
+                TxtSoftweaText.Select()
                 Exit Sub
             Else
                 If InStr(TxtSoftweaText.Text, ",") > 0 Then
@@ -283,7 +283,7 @@ Public Class DlgActSettings
 
         End If
         TxtLocate.Text = ""
-        CmbActKind.SelectedValue = 0
+        CmbActKind.SelectedIndex = 0
         ' With ChkWaitMode checked, the wait time is kept for the next entry.
         If ChkWaitMode.Checked = False Then
             TxtSleepTime.Text = ""
@@ -350,10 +350,11 @@ Public Class DlgActSettings
     'Note     :
     '********************************************
     Private Sub CmdRegist_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdRegist.Click
-        ' 0 means nothing was edited since load.
-        If MeFlgInput = 0 Then
+        ' 0 means no line was edited since load; with the name and note as loaded, nothing is saved.
+        If MeFlgInput = 0 And Not TxtActionGroupName.Modified And Not RTxtNote.Modified Then
             Me.DialogResult = DialogResult.OK
             Me.Close()
+            Exit Sub
         End If
 
 

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Dialog for adding or editing one project. It reports OK to the caller after a save and Cancel
-''' otherwise.
+''' otherwise; after a failed save it stays open.
 ''' </summary>
 Public Class DlgPjRegist
     Dim MeFlgInput As Integer
@@ -51,6 +51,7 @@ Public Class DlgPjRegist
 
         'プロジェクト情報の更新
         rtn = SaveProjectInfo(G_FilProjectInfo, G_BuffProjectInfo, G_SelectProjectNo, paramProjectInfo)
+        If rtn = -1 Then Exit Sub
 
         DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()

@@ -116,8 +116,8 @@ Public Class FrmActAdvance
     End Sub
     Private Sub CmdRegist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdRegist.Click
 
-        ' Errors from here on are skipped, so Kill on an absent file and the save result do not
-        ' stop the completion message.
+        ' Errors from here on are skipped, so Kill on an absent file does not stop the completion
+        ' message. A failed save has shown its own message and keeps the not-registered mark.
         On Error Resume Next
 
         Dim CntAction As Integer
@@ -159,14 +159,18 @@ Public Class FrmActAdvance
         '     -1:異常終了() 
         '------------------------------ 
         ret = SaveActionADVListInfo(G_FilActionADVList, G_BuffActionADVList)
+        If ret = -1 Then
+            NotRegist.Visible = True
+            Exit Sub
+        End If
 
         MsgBox("実行選択リストを登録しました。", MsgBoxStyle.Information, "PROP")
 
     End Sub
     Private Sub CmdADV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdADV.Click
 
-        ' Errors from here on are skipped, so Kill on an absent file and a failed save both fall
-        ' through to the next line.
+        ' Errors from here on are skipped, so Kill on an absent file falls through to the next
+        ' line. A failed save has shown its own message, and the run does not start.
         On Error Resume Next
 
         Dim CntAction As Integer
@@ -220,6 +224,10 @@ Public Class FrmActAdvance
         '     -1:異常終了() 
         '------------------------------ 
         ret = SaveActionADVListInfo(G_FilActionADVList, G_BuffActionADVList)
+        If ret = -1 Then
+            NotRegist.Visible = True
+            Exit Sub
+        End If
 
         '実行回数セット
         GTMaxActionList = CInt(TxtLoopCnt.Text)
@@ -359,6 +367,7 @@ Public Class FrmActAdvance
     Private Sub ComInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComInsert.Click
         '実行リストに挿入
         If LstADVList.Items.Count = 0 Then Exit Sub
+        If LstAction.Items.Count = 0 Then Exit Sub
         NotRegist.Visible = True
         If LstADVList.SelectedIndex < 0 Then
             MsgBox("実行選択リストを選択してください。", MsgBoxStyle.Information, "PROP")

@@ -123,7 +123,7 @@ Public Class FrmActList
                 Kill(G_FilActionList)
             Else
                 'アクションデータから削除
-                DelActionList(G_FilActionList, G_BuffActionList, G_SelectActionNo)
+                If DelActionList(G_FilActionList, G_BuffActionList, G_SelectActionNo) = -1 Then Exit Sub
             End If
 
             ' The list is reloaded before the data files are deleted and renamed, so the display

@@ -78,7 +78,7 @@ Public Class FrmPjListMain
         If intOldListCnt = 1 Then
             Kill(G_FilProjectInfo)
         Else
-            DelProjectInfo(G_FilProjectInfo, G_BuffProjectInfo, G_SelectProjectNo)
+            If DelProjectInfo(G_FilProjectInfo, G_BuffProjectInfo, G_SelectProjectNo) = -1 Then Exit Sub
         End If
 
         'プロジェクトのフォルダ(DAT\n)を削除

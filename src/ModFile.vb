@@ -240,7 +240,7 @@ ErrProc:
         Dim i As Integer
         Dim j As Integer
 
-        lRet = -1
+        lRet = 0
         Fno = 0
         j = 0
 
@@ -463,7 +463,7 @@ ErrProc:
         Dim i As Integer
         Dim j As Integer
 
-        lRet = -1
+        lRet = 0
         Fno = 0
         j = 0
 

@@ -84,6 +84,25 @@ Public Class ActionScreensTests
     End Sub
 
     <Fact>
+    Public Sub RegistWithoutEditsSavesNothingButANewNameIsSaved()
+        WithNewGroup(Sub(d) d.CmdRegist.PerformClick())
+        Assert.Empty(Items(Frm.FrmActList.LstAction))
+        Assert.Empty(Directory.GetFiles(Dat("0")))
+
+        MakeGroup(0, 0, "G0", Stp(CS_LeftScreenCapture))
+        Frm.FrmActList.CmdEnd.PerformClick()
+        OpenProject()
+        OnModal(Of DlgActSettings)(
+            Sub(d)
+                d.TxtActionGroupName.Text = "G0b"
+                d.TxtActionGroupName.Modified = True
+                d.CmdRegist.PerformClick()
+            End Sub)
+        Frm.FrmActList.CmdUpdate.PerformClick()
+        Assert.Equal({"      1 G0b"}, Items(Frm.FrmActList.LstAction))
+    End Sub
+
+    <Fact>
     Public Sub GroupButtonsAskForASelectedGroup()
         MakeProjects("P")
         OpenProject()
@@ -276,6 +295,28 @@ Public Class ActionScreensTests
         a.CmdRegist.PerformClick()
         Assert.False(File.Exists(Dat("0", "TcActionSelect.dat")))
         Assert.Equal({"実行選択リストを登録しました。", "実行選択リストを登録しました。"}, Messages)
+    End Sub
+
+    <Fact>
+    Public Sub RunListKeepsItsMarkWhenTheSaveFailsAndInsertNeedsAGroup()
+        MakeProjects("P")
+        MakeGroup(0, 0, "G0", Stp(CS_LeftScreenCapture))
+        Directory.CreateDirectory(Dat("0", "TcActionSelect.dat"))
+        OpenProject()
+        Frm.FrmActList.CmdSelect.PerformClick()
+        Frm.FrmActAdvance.ComIn.PerformClick()
+        Frm.FrmActAdvance.CmdRegist.PerformClick()
+        Assert.True(Frm.FrmActAdvance.NotRegist.Visible)
+        Assert.Equal({"実行選択リストにエラーがあり、実行出来ませんでした。"}, Messages)
+
+        ' A saved run list whose group list file is gone: insert has no group to add.
+        Frm.FrmActAdvance.CmdCancel.PerformClick()
+        Directory.Delete(Dat("0", "TcActionSelect.dat"))
+        File.WriteAllText(Dat("0", "TcActionSelect.dat"), """1"",""G0""")
+        File.Delete(Dat("0", "TcActionList.dat"))
+        Frm.FrmActList.CmdSelect.PerformClick()
+        Frm.FrmActAdvance.ComInsert.PerformClick()
+        Assert.Equal({"      1 G0"}, Items(Frm.FrmActAdvance.LstADVList))
     End Sub
 
     <Fact>

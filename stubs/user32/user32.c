@@ -52,7 +52,7 @@ int32_t GetCursorPos(POINT *pos)
 }
 
 /* Presses and releases the left and right buttons at the pointer, as dwFlags says. */
-void mouse_event(int64_t dwFlags, int64_t dx, int64_t dy, int64_t cButtons, int64_t dwExtraInfo)
+void mouse_event(uint32_t dwFlags, uint32_t dx, uint32_t dy, uint32_t cButtons, uintptr_t dwExtraInfo)
 {
     Display *d = open_display();
     if (d == NULL)
