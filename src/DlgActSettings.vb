@@ -73,7 +73,7 @@ Public Class DlgActSettings
             ' F1 fills in the current cursor position as "X,Y", the same form the coordinate check
             ' expects.
             GetCursorPos(MoP)
-            TxtLocate.Text = CStr(MoP.X) & "," & CStr(MoP.Y)
+            TxtLocate.Text = MoP.X & "," & MoP.Y
         End If
     End Sub
 
@@ -102,9 +102,8 @@ Public Class DlgActSettings
         ' Overrides the txt filter set in the designer for OpenFileDialog1.
         OpenFileDialog1.Filter = "ALL files (*.*)|*.*"
         OpenFileDialog1.FilterIndex = 1
-        ' A result of 1 is DialogResult.OK. On cancel the path field is left as it was.
-        Dim rSt As Integer = OpenFileDialog1.ShowDialog()
-        If rSt = 1 Then
+        ' On cancel the path field is left as it was.
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             TxtSoftweaText.Text = OpenFileDialog1.FileName
         End If
     End Sub
@@ -129,42 +128,42 @@ Public Class DlgActSettings
         Dim CheckFlg() As Integer = New Integer() {0, 0, 0, 0}
 
         Select Case CmbActKind.SelectedIndex
-            Case 0
+            Case CS_LeftCilck
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
                 CheckFlg(3) = 0
-            Case 1
+            Case CS_RightCilck
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
                 CheckFlg(3) = 0
-            Case 2
+            Case CS_LeftWCilck
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
                 CheckFlg(3) = 0
-            Case 3
+            Case CS_LeftCilckOn
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
                 CheckFlg(3) = 0
-            Case 4
+            Case CS_LeftCilckOff
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
                 CheckFlg(3) = 0
-            Case 5
+            Case CS_LeftTextInput
                 CheckFlg(0) = 0
                 CheckFlg(1) = 1
                 CheckFlg(2) = 1
                 CheckFlg(3) = 0
-            Case 6
+            Case CS_LeftSoft
                 CheckFlg(0) = 0
                 CheckFlg(1) = 0
                 CheckFlg(2) = 0
                 CheckFlg(3) = 1
-            Case 7
+            Case CS_LeftScreenCapture
                 CheckFlg(0) = 0
                 CheckFlg(1) = 0
                 CheckFlg(2) = 0
@@ -318,21 +317,21 @@ Public Class DlgActSettings
         ' Kind names must match the combo items exactly. An unknown name leaves the previous
         ' selection.
         If pActKind = "左クリック" Then
-            CmbActKind.SelectedIndex = 0
+            CmbActKind.SelectedIndex = CS_LeftCilck
         ElseIf pActKind = "右クリック" Then
-            CmbActKind.SelectedIndex = 1
+            CmbActKind.SelectedIndex = CS_RightCilck
         ElseIf pActKind = "左Ｗクリック" Then
-            CmbActKind.SelectedIndex = 2
+            CmbActKind.SelectedIndex = CS_LeftWCilck
         ElseIf pActKind = "左クリック（押す）" Then
-            CmbActKind.SelectedIndex = 3
+            CmbActKind.SelectedIndex = CS_LeftCilckOn
         ElseIf pActKind = "左クリック（放す）" Then
-            CmbActKind.SelectedIndex = 4
+            CmbActKind.SelectedIndex = CS_LeftCilckOff
         ElseIf pActKind = "クリップボード" Then
-            CmbActKind.SelectedIndex = 5
+            CmbActKind.SelectedIndex = CS_LeftTextInput
         ElseIf pActKind = "外部ソフトウェア起動" Then
-            CmbActKind.SelectedIndex = 6
+            CmbActKind.SelectedIndex = CS_LeftSoft
         ElseIf pActKind = "画面キャプチャ" Then
-            CmbActKind.SelectedIndex = 7
+            CmbActKind.SelectedIndex = CS_LeftScreenCapture
         End If
         TxtSleepTime.Text = GetCommaSelectData(WLine, 3)
         TxtInputText.Text = GetCommaSelectData(WLine, 4)
@@ -383,21 +382,21 @@ Public Class DlgActSettings
             ' Maps the displayed kind name back to the stored code "0" to "7". This must stay the
             ' reverse of the Select Case in CmDispActionListBox.
             If pActKind = "左クリック" Then
-                StrAction(R).ActionKind = CStr(0)
+                StrAction(R).ActionKind = CStr(CS_LeftCilck)
             ElseIf pActKind = "右クリック" Then
-                StrAction(R).ActionKind = CStr(1)
+                StrAction(R).ActionKind = CStr(CS_RightCilck)
             ElseIf pActKind = "左Ｗクリック" Then
-                StrAction(R).ActionKind = CStr(2)
+                StrAction(R).ActionKind = CStr(CS_LeftWCilck)
             ElseIf pActKind = "左クリック（押す）" Then
-                StrAction(R).ActionKind = CStr(3)
+                StrAction(R).ActionKind = CStr(CS_LeftCilckOn)
             ElseIf pActKind = "左クリック（放す）" Then
-                StrAction(R).ActionKind = CStr(4)
+                StrAction(R).ActionKind = CStr(CS_LeftCilckOff)
             ElseIf pActKind = "クリップボード" Then
-                StrAction(R).ActionKind = CStr(5)
+                StrAction(R).ActionKind = CStr(CS_LeftTextInput)
             ElseIf pActKind = "外部ソフトウェア起動" Then
-                StrAction(R).ActionKind = CStr(6)
+                StrAction(R).ActionKind = CStr(CS_LeftSoft)
             ElseIf pActKind = "画面キャプチャ" Then
-                StrAction(R).ActionKind = CStr(7)
+                StrAction(R).ActionKind = CStr(CS_LeftScreenCapture)
             End If
 
             StrAction(R).SleepTime = GetCommaSelectData(WLine, 3)
@@ -474,21 +473,21 @@ Public Class DlgActSettings
 
             'アクションの変換処理
             Select Case G_BuffAction(t).ActionKind
-                Case CStr(0)
+                Case CStr(CS_LeftCilck)
                     WBuff = WBuff & "左クリック"
-                Case CStr(1)
+                Case CStr(CS_RightCilck)
                     WBuff = WBuff & "右クリック"
-                Case CStr(2)
+                Case CStr(CS_LeftWCilck)
                     WBuff = WBuff & "左Ｗクリック"
-                Case CStr(3)
+                Case CStr(CS_LeftCilckOn)
                     WBuff = WBuff & "左クリック（押す）"
-                Case CStr(4)
+                Case CStr(CS_LeftCilckOff)
                     WBuff = WBuff & "左クリック（放す）"
-                Case CStr(5)
+                Case CStr(CS_LeftTextInput)
                     WBuff = WBuff & "クリップボード"
-                Case CStr(6)
+                Case CStr(CS_LeftSoft)
                     WBuff = WBuff & "外部ソフトウェア起動"
-                Case CStr(7)
+                Case CStr(CS_LeftScreenCapture)
                     WBuff = WBuff & "画面キャプチャ"
             End Select
             WBuff = WBuff & ","
@@ -511,7 +510,7 @@ Public Class DlgActSettings
         ' The enabled inputs follow the CheckFlg table in CmdInputData_Click. Screen capture takes
         ' no input at all.
         Select Case CmbActKind.SelectedIndex
-            Case 0 '左クリック
+            Case CS_LeftCilck '左クリック
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -519,7 +518,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = False
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case 1 '右クリック
+            Case CS_RightCilck '右クリック
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -527,7 +526,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = False
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case 2 '左Ｗクリック
+            Case CS_LeftWCilck '左Ｗクリック
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -535,7 +534,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = False
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case 3 '左クリック（押す）
+            Case CS_LeftCilckOn '左クリック（押す）
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -543,7 +542,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = False
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case 4 '左クリック（放す）
+            Case CS_LeftCilckOff '左クリック（放す）
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -551,7 +550,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = False
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case 5 'クリップボード
+            Case CS_LeftTextInput 'クリップボード
                 TxtLocate.Enabled = False
                 CmdVisibleDisp.Enabled = False
                 TxtSleepTime.Enabled = True
@@ -559,7 +558,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = True
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case 6 '外部ソフトウェア起動
+            Case CS_LeftSoft '外部ソフトウェア起動
                 TxtLocate.Enabled = False
                 CmdVisibleDisp.Enabled = False
                 CmdInputText.Enabled = False
@@ -567,7 +566,7 @@ Public Class DlgActSettings
                 TxtSleepTime.Enabled = True
                 CmdSoftwea.Enabled = True
                 TxtSoftweaText.Enabled = True
-            Case 7 '画面キャプチャ
+            Case CS_LeftScreenCapture '画面キャプチャ
                 TxtLocate.Enabled = False
                 CmdVisibleDisp.Enabled = False
                 CmdInputText.Enabled = False
@@ -612,21 +611,21 @@ Public Class DlgActSettings
         TxtLocate.Text = GetCommaSelectData(WLine, 0) & "," & GetCommaSelectData(WLine, 1)
         pActKind = GetCommaSelectData(WLine, 2)
         If pActKind = "左クリック" Then
-            CmbActKind.SelectedIndex = 0
+            CmbActKind.SelectedIndex = CS_LeftCilck
         ElseIf pActKind = "右クリック" Then
-            CmbActKind.SelectedIndex = 1
+            CmbActKind.SelectedIndex = CS_RightCilck
         ElseIf pActKind = "左Ｗクリック" Then
-            CmbActKind.SelectedIndex = 2
+            CmbActKind.SelectedIndex = CS_LeftWCilck
         ElseIf pActKind = "左クリック（押す）" Then
-            CmbActKind.SelectedIndex = 3
+            CmbActKind.SelectedIndex = CS_LeftCilckOn
         ElseIf pActKind = "左クリック（放す）" Then
-            CmbActKind.SelectedIndex = 4
+            CmbActKind.SelectedIndex = CS_LeftCilckOff
         ElseIf pActKind = "クリップボード" Then
-            CmbActKind.SelectedIndex = 5
+            CmbActKind.SelectedIndex = CS_LeftTextInput
         ElseIf pActKind = "外部ソフトウェア起動" Then
-            CmbActKind.SelectedIndex = 6
+            CmbActKind.SelectedIndex = CS_LeftSoft
         ElseIf pActKind = "画面キャプチャ" Then
-            CmbActKind.SelectedIndex = 7
+            CmbActKind.SelectedIndex = CS_LeftScreenCapture
         End If
         TxtSleepTime.Text = GetCommaSelectData(WLine, 3)
         TxtInputText.Text = GetCommaSelectData(WLine, 4)
@@ -739,10 +738,8 @@ Public Class DlgActSettings
         ' Only files named Tc_*.dat are offered.
         OpenFileDialog2.Filter = "DAT files (Tc_*.dat)|Tc_*.dat"
         OpenFileDialog2.FilterIndex = 1
-        Dim rSt As Integer = OpenFileDialog2.ShowDialog()
-        ' A result of 1 is DialogResult.OK. The chosen file's rows are appended to the end of the
-        ' list.
-        If rSt = 1 Then
+        ' The chosen file's rows are appended to the end of the list.
+        If OpenFileDialog2.ShowDialog() = DialogResult.OK Then
             CmDispActionListBox(OpenFileDialog2.FileName)
         End If
 

@@ -29,12 +29,12 @@ Public Class DlgPjRegist
 
         ' Text that is only spaces counts as empty, but the untrimmed text is what gets saved.
         If Trim(TxtPrijectName.Text) = "" Then
-            MsgBox("プロジェクト名が入力されていません。", 0 + MsgBoxStyle.Information, "PROP")
+            MsgBox("プロジェクト名が入力されていません。", MsgBoxStyle.Information, "PROP")
             TxtPrijectName.Select()
             Exit Sub
         End If
         If Trim(TxtProjectNo.Text) = "" Then
-            MsgBox("整理記号が入力されていません。", 0 + MsgBoxStyle.Information, "PROP")
+            MsgBox("整理記号が入力されていません。", MsgBoxStyle.Information, "PROP")
             TxtProjectNo.Select()
             Exit Sub
         End If
