@@ -128,27 +128,27 @@ Public Class DlgActSettings
         Dim CheckFlg() As Integer = New Integer() {0, 0, 0, 0}
 
         Select Case CmbActKind.SelectedIndex
-            Case CS_LeftCilck
+            Case CS_LeftClick
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
                 CheckFlg(3) = 0
-            Case CS_RightCilck
+            Case CS_RightClick
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
                 CheckFlg(3) = 0
-            Case CS_LeftWCilck
+            Case CS_LeftWClick
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
                 CheckFlg(3) = 0
-            Case CS_LeftCilckOn
+            Case CS_LeftClickOn
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
                 CheckFlg(3) = 0
-            Case CS_LeftCilckOff
+            Case CS_LeftClickOff
                 CheckFlg(0) = 1
                 CheckFlg(1) = 1
                 CheckFlg(2) = 0
@@ -317,15 +317,15 @@ Public Class DlgActSettings
         ' Kind names must match the combo items exactly. An unknown name leaves the previous
         ' selection.
         If pActKind = "左クリック" Then
-            CmbActKind.SelectedIndex = CS_LeftCilck
+            CmbActKind.SelectedIndex = CS_LeftClick
         ElseIf pActKind = "右クリック" Then
-            CmbActKind.SelectedIndex = CS_RightCilck
+            CmbActKind.SelectedIndex = CS_RightClick
         ElseIf pActKind = "左Ｗクリック" Then
-            CmbActKind.SelectedIndex = CS_LeftWCilck
+            CmbActKind.SelectedIndex = CS_LeftWClick
         ElseIf pActKind = "左クリック（押す）" Then
-            CmbActKind.SelectedIndex = CS_LeftCilckOn
+            CmbActKind.SelectedIndex = CS_LeftClickOn
         ElseIf pActKind = "左クリック（放す）" Then
-            CmbActKind.SelectedIndex = CS_LeftCilckOff
+            CmbActKind.SelectedIndex = CS_LeftClickOff
         ElseIf pActKind = "クリップボード" Then
             CmbActKind.SelectedIndex = CS_LeftTextInput
         ElseIf pActKind = "外部ソフトウェア起動" Then
@@ -382,15 +382,15 @@ Public Class DlgActSettings
             ' Maps the displayed kind name back to the stored code "0" to "7". This must stay the
             ' reverse of the Select Case in CmDispActionListBox.
             If pActKind = "左クリック" Then
-                StrAction(R).ActionKind = CStr(CS_LeftCilck)
+                StrAction(R).ActionKind = CStr(CS_LeftClick)
             ElseIf pActKind = "右クリック" Then
-                StrAction(R).ActionKind = CStr(CS_RightCilck)
+                StrAction(R).ActionKind = CStr(CS_RightClick)
             ElseIf pActKind = "左Ｗクリック" Then
-                StrAction(R).ActionKind = CStr(CS_LeftWCilck)
+                StrAction(R).ActionKind = CStr(CS_LeftWClick)
             ElseIf pActKind = "左クリック（押す）" Then
-                StrAction(R).ActionKind = CStr(CS_LeftCilckOn)
+                StrAction(R).ActionKind = CStr(CS_LeftClickOn)
             ElseIf pActKind = "左クリック（放す）" Then
-                StrAction(R).ActionKind = CStr(CS_LeftCilckOff)
+                StrAction(R).ActionKind = CStr(CS_LeftClickOff)
             ElseIf pActKind = "クリップボード" Then
                 StrAction(R).ActionKind = CStr(CS_LeftTextInput)
             ElseIf pActKind = "外部ソフトウェア起動" Then
@@ -473,15 +473,15 @@ Public Class DlgActSettings
 
             'アクションの変換処理
             Select Case G_BuffAction(t).ActionKind
-                Case CStr(CS_LeftCilck)
+                Case CStr(CS_LeftClick)
                     WBuff = WBuff & "左クリック"
-                Case CStr(CS_RightCilck)
+                Case CStr(CS_RightClick)
                     WBuff = WBuff & "右クリック"
-                Case CStr(CS_LeftWCilck)
+                Case CStr(CS_LeftWClick)
                     WBuff = WBuff & "左Ｗクリック"
-                Case CStr(CS_LeftCilckOn)
+                Case CStr(CS_LeftClickOn)
                     WBuff = WBuff & "左クリック（押す）"
-                Case CStr(CS_LeftCilckOff)
+                Case CStr(CS_LeftClickOff)
                     WBuff = WBuff & "左クリック（放す）"
                 Case CStr(CS_LeftTextInput)
                     WBuff = WBuff & "クリップボード"
@@ -510,7 +510,7 @@ Public Class DlgActSettings
         ' The enabled inputs follow the CheckFlg table in CmdInputData_Click. Screen capture takes
         ' no input at all.
         Select Case CmbActKind.SelectedIndex
-            Case CS_LeftCilck '左クリック
+            Case CS_LeftClick '左クリック
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -518,7 +518,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = False
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case CS_RightCilck '右クリック
+            Case CS_RightClick '右クリック
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -526,7 +526,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = False
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case CS_LeftWCilck '左Ｗクリック
+            Case CS_LeftWClick '左Ｗクリック
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -534,7 +534,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = False
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case CS_LeftCilckOn '左クリック（押す）
+            Case CS_LeftClickOn '左クリック（押す）
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -542,7 +542,7 @@ Public Class DlgActSettings
                 TxtInputText.Enabled = False
                 CmdSoftwea.Enabled = False
                 TxtSoftweaText.Enabled = False
-            Case CS_LeftCilckOff '左クリック（放す）
+            Case CS_LeftClickOff '左クリック（放す）
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
@@ -611,15 +611,15 @@ Public Class DlgActSettings
         TxtLocate.Text = GetCommaSelectData(WLine, 0) & "," & GetCommaSelectData(WLine, 1)
         pActKind = GetCommaSelectData(WLine, 2)
         If pActKind = "左クリック" Then
-            CmbActKind.SelectedIndex = CS_LeftCilck
+            CmbActKind.SelectedIndex = CS_LeftClick
         ElseIf pActKind = "右クリック" Then
-            CmbActKind.SelectedIndex = CS_RightCilck
+            CmbActKind.SelectedIndex = CS_RightClick
         ElseIf pActKind = "左Ｗクリック" Then
-            CmbActKind.SelectedIndex = CS_LeftWCilck
+            CmbActKind.SelectedIndex = CS_LeftWClick
         ElseIf pActKind = "左クリック（押す）" Then
-            CmbActKind.SelectedIndex = CS_LeftCilckOn
+            CmbActKind.SelectedIndex = CS_LeftClickOn
         ElseIf pActKind = "左クリック（放す）" Then
-            CmbActKind.SelectedIndex = CS_LeftCilckOff
+            CmbActKind.SelectedIndex = CS_LeftClickOff
         ElseIf pActKind = "クリップボード" Then
             CmbActKind.SelectedIndex = CS_LeftTextInput
         ElseIf pActKind = "外部ソフトウェア起動" Then

@@ -30,7 +30,7 @@ Partial Class DlgPjRegist
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
-        Me.TxtPrijectName = New System.Windows.Forms.TextBox
+        Me.TxtProjectName = New System.Windows.Forms.TextBox
         Me.TxtProjectNo = New System.Windows.Forms.TextBox
         Me.TxtPMName = New System.Windows.Forms.TextBox
         Me.RTxtNote = New System.Windows.Forms.RichTextBox
@@ -114,14 +114,14 @@ Partial Class DlgPjRegist
         Me.Label4.TabIndex = 4
         Me.Label4.Text = "備考"
         '
-        'TxtPrijectName
+        'TxtProjectName
         '
-        Me.TxtPrijectName.ImeMode = System.Windows.Forms.ImeMode.[On]
-        Me.TxtPrijectName.Location = New System.Drawing.Point(40, 82)
-        Me.TxtPrijectName.MaxLength = 60
-        Me.TxtPrijectName.Name = "TxtPrijectName"
-        Me.TxtPrijectName.Size = New System.Drawing.Size(352, 19)
-        Me.TxtPrijectName.TabIndex = 1
+        Me.TxtProjectName.ImeMode = System.Windows.Forms.ImeMode.[On]
+        Me.TxtProjectName.Location = New System.Drawing.Point(40, 82)
+        Me.TxtProjectName.MaxLength = 60
+        Me.TxtProjectName.Name = "TxtProjectName"
+        Me.TxtProjectName.Size = New System.Drawing.Size(352, 19)
+        Me.TxtProjectName.TabIndex = 1
         '
         'TxtProjectNo
         '
@@ -212,7 +212,7 @@ Partial Class DlgPjRegist
         Me.Controls.Add(Me.RTxtNote)
         Me.Controls.Add(Me.TxtPMName)
         Me.Controls.Add(Me.TxtProjectNo)
-        Me.Controls.Add(Me.TxtPrijectName)
+        Me.Controls.Add(Me.TxtProjectName)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
@@ -236,7 +236,7 @@ Partial Class DlgPjRegist
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents TxtPrijectName As System.Windows.Forms.TextBox
+    Friend WithEvents TxtProjectName As System.Windows.Forms.TextBox
     Friend WithEvents TxtProjectNo As System.Windows.Forms.TextBox
     Friend WithEvents TxtPMName As System.Windows.Forms.TextBox
     Friend WithEvents RTxtNote As System.Windows.Forms.RichTextBox

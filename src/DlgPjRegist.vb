@@ -9,7 +9,7 @@ Public Class DlgPjRegist
         MeFlgInput = 0
         '問題データの初期設定
         TxtProjectNo.Text = ""
-        TxtPrijectName.Text = ""
+        TxtProjectName.Text = ""
         TxtPMName.Text = ""
         TxtSEName.Text = ""
         TxtChargeName.Text = ""
@@ -28,9 +28,9 @@ Public Class DlgPjRegist
         Dim paramProjectInfo As CStrProjectInfo
 
         ' Text that is only spaces counts as empty, but the untrimmed text is what gets saved.
-        If Trim(TxtPrijectName.Text) = "" Then
+        If Trim(TxtProjectName.Text) = "" Then
             MsgBox("プロジェクト名が入力されていません。", MsgBoxStyle.Information, "PROP")
-            TxtPrijectName.Select()
+            TxtProjectName.Select()
             Exit Sub
         End If
         If Trim(TxtProjectNo.Text) = "" Then
@@ -41,7 +41,7 @@ Public Class DlgPjRegist
 
         ' パラメータの作成
         paramProjectInfo.PIChain = ""
-        paramProjectInfo.ProjectName = TxtPrijectName.Text
+        paramProjectInfo.ProjectName = TxtProjectName.Text
         paramProjectInfo.ProjectNo = TxtProjectNo.Text
         paramProjectInfo.PMName = TxtPMName.Text
         paramProjectInfo.SEName = TxtSEName.Text
@@ -69,7 +69,7 @@ Public Class DlgPjRegist
 
         CmDispProject = 0
         'プロジェクト名の表示
-        TxtPrijectName.Text = G_BuffProjectInfo(pRecordNo).ProjectName
+        TxtProjectName.Text = G_BuffProjectInfo(pRecordNo).ProjectName
         'プロジェクトNoの表示
         TxtProjectNo.Text = G_BuffProjectInfo(pRecordNo).ProjectNo
         'PMNameの表示

@@ -145,10 +145,10 @@ Public Class ActionScreensTests
         Dim intCount As Integer = -1
         WithNewGroup(
             Sub(d)
-                Add(d, CS_LeftCilck, "")
-                Add(d, CS_LeftCilck, "1020")
-                Add(d, CS_LeftCilck, "10,20", pWait:="x")
-                Add(d, CS_LeftCilck, "10,20", pWait:="1,0")
+                Add(d, CS_LeftClick, "")
+                Add(d, CS_LeftClick, "1020")
+                Add(d, CS_LeftClick, "10,20", pWait:="x")
+                Add(d, CS_LeftClick, "10,20", pWait:="1,0")
                 Add(d, CS_LeftTextInput, "", pText:="a,b")
                 Add(d, CS_LeftSoft, "", pSoft:="")
                 intCount = d.LstAction.Items.Count
@@ -168,12 +168,12 @@ Public Class ActionScreensTests
                 d = dlg
                 ' The points of the lines, in list order.
                 Dim points = Function() String.Join("|", Items(d.LstAction).Select(Function(l) l.Substring(0, 3)))
-                Add(d, CS_LeftCilck, "1,1")
-                Add(d, CS_LeftCilck, "2,2")
-                Add(d, CS_LeftCilck, "3,3")
+                Add(d, CS_LeftClick, "1,1")
+                Add(d, CS_LeftClick, "2,2")
+                Add(d, CS_LeftClick, "3,3")
                 d.RadMode2.Checked = True
                 d.LstAction.SelectedIndex = 0
-                Add(d, CS_LeftCilck, "4,4")
+                Add(d, CS_LeftClick, "4,4")
                 strSteps.Add(points())
                 d.LstAction.SelectedIndex = 1
                 d.CmdListUp.PerformClick()
@@ -189,7 +189,7 @@ Public Class ActionScreensTests
                 d.LstAction.SelectedIndex = 0
                 Raise(d.LstAction, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
                 strSteps.Add(d.CmdInputData.Text & " " & d.TxtLocate.Text & " " & d.CmdRegist.Enabled)
-                Add(d, CS_RightCilck, "9,9")
+                Add(d, CS_RightClick, "9,9")
                 strSteps.Add(d.CmdInputData.Text & " " & Items(d.LstAction)(0))
                 MsgAnswer = DialogResult.No
                 d.CmdCancel2.PerformClick()
