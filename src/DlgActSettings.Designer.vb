@@ -34,9 +34,9 @@ Partial Class DlgActSettings
         Me.TxtSleepTime = New System.Windows.Forms.TextBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
-        Me.TxtSoftweaText = New System.Windows.Forms.TextBox
+        Me.TxtSoftwareText = New System.Windows.Forms.TextBox
         Me.TxtLocate = New System.Windows.Forms.TextBox
-        Me.CmdSoftwea = New System.Windows.Forms.Button
+        Me.CmdSoftware = New System.Windows.Forms.Button
         Me.CmbActKind = New System.Windows.Forms.ComboBox
         Me.Label6 = New System.Windows.Forms.Label
         Me.CmdVisibleDisp = New System.Windows.Forms.Button
@@ -89,9 +89,9 @@ Partial Class DlgActSettings
         Me.GroupBox1.Controls.Add(Me.TxtSleepTime)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.Label3)
-        Me.GroupBox1.Controls.Add(Me.TxtSoftweaText)
+        Me.GroupBox1.Controls.Add(Me.TxtSoftwareText)
         Me.GroupBox1.Controls.Add(Me.TxtLocate)
-        Me.GroupBox1.Controls.Add(Me.CmdSoftwea)
+        Me.GroupBox1.Controls.Add(Me.CmdSoftware)
         Me.GroupBox1.Controls.Add(Me.CmbActKind)
         Me.GroupBox1.Controls.Add(Me.Label6)
         Me.GroupBox1.Controls.Add(Me.CmdVisibleDisp)
@@ -179,13 +179,13 @@ Partial Class DlgActSettings
         Me.Label3.TabIndex = 20
         Me.Label3.Text = "座標"
         '
-        'TxtSoftweaText
+        'TxtSoftwareText
         '
-        Me.TxtSoftweaText.ImeMode = System.Windows.Forms.ImeMode.Off
-        Me.TxtSoftweaText.Location = New System.Drawing.Point(14, 219)
-        Me.TxtSoftweaText.Name = "TxtSoftweaText"
-        Me.TxtSoftweaText.Size = New System.Drawing.Size(311, 19)
-        Me.TxtSoftweaText.TabIndex = 6
+        Me.TxtSoftwareText.ImeMode = System.Windows.Forms.ImeMode.Off
+        Me.TxtSoftwareText.Location = New System.Drawing.Point(14, 219)
+        Me.TxtSoftwareText.Name = "TxtSoftwareText"
+        Me.TxtSoftwareText.Size = New System.Drawing.Size(311, 19)
+        Me.TxtSoftwareText.TabIndex = 6
         '
         'TxtLocate
         '
@@ -195,14 +195,14 @@ Partial Class DlgActSettings
         Me.TxtLocate.Size = New System.Drawing.Size(86, 19)
         Me.TxtLocate.TabIndex = 1
         '
-        'CmdSoftwea
+        'CmdSoftware
         '
-        Me.CmdSoftwea.Location = New System.Drawing.Point(241, 191)
-        Me.CmdSoftwea.Name = "CmdSoftwea"
-        Me.CmdSoftwea.Size = New System.Drawing.Size(85, 22)
-        Me.CmdSoftwea.TabIndex = 5
-        Me.CmdSoftwea.Text = "ファイル"
-        Me.CmdSoftwea.UseVisualStyleBackColor = True
+        Me.CmdSoftware.Location = New System.Drawing.Point(241, 191)
+        Me.CmdSoftware.Name = "CmdSoftware"
+        Me.CmdSoftware.Size = New System.Drawing.Size(85, 22)
+        Me.CmdSoftware.TabIndex = 5
+        Me.CmdSoftware.Text = "ファイル"
+        Me.CmdSoftware.UseVisualStyleBackColor = True
         '
         'CmbActKind
         '
@@ -435,9 +435,9 @@ Partial Class DlgActSettings
     Friend WithEvents TxtSleepTime As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents TxtSoftweaText As System.Windows.Forms.TextBox
+    Friend WithEvents TxtSoftwareText As System.Windows.Forms.TextBox
     Friend WithEvents TxtLocate As System.Windows.Forms.TextBox
-    Friend WithEvents CmdSoftwea As System.Windows.Forms.Button
+    Friend WithEvents CmdSoftware As System.Windows.Forms.Button
     Friend WithEvents CmbActKind As System.Windows.Forms.ComboBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents CmdVisibleDisp As System.Windows.Forms.Button

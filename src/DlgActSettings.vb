@@ -34,7 +34,7 @@ Public Class DlgActSettings
         TxtLocate.Text = ""
         TxtSleepTime.Text = ""
         TxtInputText.Text = ""
-        TxtSoftweaText.Text = ""
+        TxtSoftwareText.Text = ""
 
         ' Clears the shared action buffer before any file is read into it.
         ReDim G_BuffAction(0)
@@ -97,14 +97,14 @@ Public Class DlgActSettings
     'Argment  :
     'Note     :
     '*********************************************
-    Private Sub CmdSoftwea_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdSoftwea.Click
+    Private Sub CmdSoftware_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdSoftware.Click
         OpenFileDialog1.InitialDirectory = "c:\"
         ' Overrides the txt filter set in the designer for OpenFileDialog1.
         OpenFileDialog1.Filter = "ALL files (*.*)|*.*"
         OpenFileDialog1.FilterIndex = 1
         ' On cancel the path field is left as it was.
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            TxtSoftweaText.Text = OpenFileDialog1.FileName
+            TxtSoftwareText.Text = OpenFileDialog1.FileName
         End If
     End Sub
 
@@ -240,19 +240,19 @@ Public Class DlgActSettings
         End If
 
         If CheckFlg(3) = 1 Then
-            If Trim(TxtSoftweaText.Text) = "" Then
+            If Trim(TxtSoftwareText.Text) = "" Then
                 MsgBox("必須項目に、入力がありません。", MsgBoxStyle.Information, "PROP")
-                TxtSoftweaText.Select()
+                TxtSoftwareText.Select()
                 Exit Sub
             Else
-                If InStr(TxtSoftweaText.Text, ",") > 0 Then
+                If InStr(TxtSoftwareText.Text, ",") > 0 Then
                     MsgBox("入力した値に誤りがあります。", MsgBoxStyle.Information, "PROP")
-                    TxtSoftweaText.Select()
+                    TxtSoftwareText.Select()
                     Exit Sub
                 Else
                     ' The path is the last field and has no trailing comma. Kinds without a path
                     ' end after the text field's comma, which still leaves six fields.
-                    WVal = WVal & TxtSoftweaText.Text
+                    WVal = WVal & TxtSoftwareText.Text
                 End If
             End If
         End If
@@ -288,7 +288,7 @@ Public Class DlgActSettings
             TxtSleepTime.Text = ""
         End If
         TxtInputText.Text = ""
-        TxtSoftweaText.Text = ""
+        TxtSoftwareText.Text = ""
         TxtLocate.Select()
         MeFlgInput = 1
     End Sub
@@ -335,7 +335,7 @@ Public Class DlgActSettings
         End If
         TxtSleepTime.Text = GetCommaSelectData(WLine, 3)
         TxtInputText.Text = GetCommaSelectData(WLine, 4)
-        TxtSoftweaText.Text = GetCommaSelectData(WLine, 5)
+        TxtSoftwareText.Text = GetCommaSelectData(WLine, 5)
         LstAction.Items.RemoveAt(LstAction.Items.Count - 1)
         MeFlgInput = 1
     End Sub
@@ -516,64 +516,64 @@ Public Class DlgActSettings
                 TxtSleepTime.Enabled = True
                 CmdInputText.Enabled = False
                 TxtInputText.Enabled = False
-                CmdSoftwea.Enabled = False
-                TxtSoftweaText.Enabled = False
+                CmdSoftware.Enabled = False
+                TxtSoftwareText.Enabled = False
             Case CS_RightClick '右クリック
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
                 CmdInputText.Enabled = False
                 TxtInputText.Enabled = False
-                CmdSoftwea.Enabled = False
-                TxtSoftweaText.Enabled = False
+                CmdSoftware.Enabled = False
+                TxtSoftwareText.Enabled = False
             Case CS_LeftWClick '左Ｗクリック
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
                 CmdInputText.Enabled = False
                 TxtInputText.Enabled = False
-                CmdSoftwea.Enabled = False
-                TxtSoftweaText.Enabled = False
+                CmdSoftware.Enabled = False
+                TxtSoftwareText.Enabled = False
             Case CS_LeftClickOn '左クリック（押す）
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
                 CmdInputText.Enabled = False
                 TxtInputText.Enabled = False
-                CmdSoftwea.Enabled = False
-                TxtSoftweaText.Enabled = False
+                CmdSoftware.Enabled = False
+                TxtSoftwareText.Enabled = False
             Case CS_LeftClickOff '左クリック（放す）
                 TxtLocate.Enabled = True
                 CmdVisibleDisp.Enabled = True
                 TxtSleepTime.Enabled = True
                 CmdInputText.Enabled = False
                 TxtInputText.Enabled = False
-                CmdSoftwea.Enabled = False
-                TxtSoftweaText.Enabled = False
+                CmdSoftware.Enabled = False
+                TxtSoftwareText.Enabled = False
             Case CS_LeftTextInput 'クリップボード
                 TxtLocate.Enabled = False
                 CmdVisibleDisp.Enabled = False
                 TxtSleepTime.Enabled = True
                 CmdInputText.Enabled = True
                 TxtInputText.Enabled = True
-                CmdSoftwea.Enabled = False
-                TxtSoftweaText.Enabled = False
+                CmdSoftware.Enabled = False
+                TxtSoftwareText.Enabled = False
             Case CS_LeftSoft '外部ソフトウェア起動
                 TxtLocate.Enabled = False
                 CmdVisibleDisp.Enabled = False
                 CmdInputText.Enabled = False
                 TxtInputText.Enabled = False
                 TxtSleepTime.Enabled = True
-                CmdSoftwea.Enabled = True
-                TxtSoftweaText.Enabled = True
+                CmdSoftware.Enabled = True
+                TxtSoftwareText.Enabled = True
             Case CS_LeftScreenCapture '画面キャプチャ
                 TxtLocate.Enabled = False
                 CmdVisibleDisp.Enabled = False
                 CmdInputText.Enabled = False
                 TxtInputText.Enabled = False
                 TxtSleepTime.Enabled = False
-                CmdSoftwea.Enabled = False
-                TxtSoftweaText.Enabled = False
+                CmdSoftware.Enabled = False
+                TxtSoftwareText.Enabled = False
         End Select
     End Sub
 
@@ -629,7 +629,7 @@ Public Class DlgActSettings
         End If
         TxtSleepTime.Text = GetCommaSelectData(WLine, 3)
         TxtInputText.Text = GetCommaSelectData(WLine, 4)
-        TxtSoftweaText.Text = GetCommaSelectData(WLine, 5)
+        TxtSoftwareText.Text = GetCommaSelectData(WLine, 5)
 
         MeFlgInput = 1
     End Sub

@@ -236,7 +236,7 @@ Public Class FrmActAdvance
         ' Hide rather than Close, so FormClosed does not fire and FrmActList stays hidden while
         ' the run window is open.
         Call Me.Hide()
-        My.Forms.FrmAdvanse.Show()
+        My.Forms.FrmAdvance.Show()
     End Sub
 
     Private Sub CmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCancel.Click

@@ -19,7 +19,7 @@ Public Class ActionScreensTests
         d.TxtLocate.Text = pLocate
         d.TxtSleepTime.Text = pWait
         d.TxtInputText.Text = pText
-        d.TxtSoftweaText.Text = pSoft
+        d.TxtSoftwareText.Text = pSoft
         d.CmdInputData.PerformClick()
     End Sub
 
@@ -120,7 +120,7 @@ Public Class ActionScreensTests
             Sub(d)
                 For i As Integer = 0 To 7
                     d.CmbActKind.SelectedIndex = i
-                    strEnabled.Add(String.Concat({d.TxtLocate, d.TxtSleepTime, d.TxtInputText, d.TxtSoftweaText}.Select(Function(c) If(c.Enabled, "1", "0"))))
+                    strEnabled.Add(String.Concat({d.TxtLocate, d.TxtSleepTime, d.TxtInputText, d.TxtSoftwareText}.Select(Function(c) If(c.Enabled, "1", "0"))))
                     Add(d, i, "10,20")
                 Next
                 d.TxtActionGroupName.Text = "Kinds"
@@ -218,8 +218,8 @@ Public Class ActionScreensTests
                 strSeen.Add(d.TxtLocate.Text)
                 d.CmbActKind.SelectedIndex = CS_LeftSoft
                 OnFileDialog(d.OpenFileDialog1, strProgram)
-                d.CmdSoftwea.PerformClick()
-                strSeen.Add(d.TxtSoftweaText.Text)
+                d.CmdSoftware.PerformClick()
+                strSeen.Add(d.TxtSoftwareText.Text)
                 OnFileDialog(d.OpenFileDialog2, Dat("0", "Tc_0_Action.dat"))
                 d.CmdListInsert.PerformClick()
                 strSeen.AddRange(Items(d.LstAction))
@@ -332,7 +332,7 @@ Public Class ActionScreensTests
         Next
         Assert.Equal(Enumerable.Repeat("実行回数が入力されていません。", 4).Concat({"実行選択リストが登録されていません。"}), Messages)
         Assert.True(Frm.FrmActAdvance.Visible)
-        Assert.False(Application.OpenForms.OfType(Of FrmAdvanse)().Any())
+        Assert.False(Application.OpenForms.OfType(Of FrmAdvance)().Any())
     End Sub
 
 End Class

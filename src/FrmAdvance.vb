@@ -2,10 +2,10 @@
 ''' Run window: replays the groups of G_BuffActionADVList GTMaxActionList times (-1 until 中止),
 ''' then shows FrmActAdvance again.
 ''' </summary>
-Public Class FrmAdvanse
+Public Class FrmAdvance
     Dim MeFlgStop As Integer
 
-    Private Sub FrmAdvanse_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub FrmAdvance_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         Dim CntLoop As Integer
         Dim CntList As Integer
@@ -45,7 +45,7 @@ Public Class FrmAdvanse
     ''' <summary>
     ''' However the window closes, the run stops and FrmActAdvance shows again.
     ''' </summary>
-    Private Sub FrmAdvanse_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub FrmAdvance_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         MeFlgStop = 1
         My.Forms.FrmActAdvance.Visible = True
     End Sub

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class FrmAdvanse
+Partial Class FrmAdvance
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
@@ -22,7 +22,7 @@ Partial Class FrmAdvanse
     'コード エディタを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmAdvanse))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmAdvance))
         Me.LabStatus = New System.Windows.Forms.Label
         Me.CmdStop = New System.Windows.Forms.Button
         Me.SuspendLayout()
@@ -45,7 +45,7 @@ Partial Class FrmAdvanse
         Me.CmdStop.Text = "中止"
         Me.CmdStop.UseVisualStyleBackColor = True
         '
-        'FrmAdvanse
+        'FrmAdvance
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -56,7 +56,7 @@ Partial Class FrmAdvanse
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Location = New System.Drawing.Point(0, 0)
         Me.MaximizeBox = False
-        Me.Name = "FrmAdvanse"
+        Me.Name = "FrmAdvance"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "アクション実行"
         Me.TopMost = True
